@@ -358,7 +358,7 @@ Public Class Form1
         splashpath = configpath & "\UT3MLSplash.bmp"
         If IO.File.Exists(splashpath) = True Then
             ClearSpashImage() 'just in case it was loaded
-            picSplash.Load(splashpath)
+            picSplash.Image = Image.FromStream(New IO.MemoryStream(IO.File.ReadAllBytes(splashpath)))
         Else
             ClearSpashImage()
         End If

@@ -16,6 +16,13 @@ Friend Class Answerer
     Private Sub Answer(sender As Object, e As EventArgs) Handles clock.Tick
         Dim dialog As Form = Application.OpenForms.Cast(Of Form)().LastOrDefault(Function(f) f.Modal AndAlso f.Visible)
         If dialog Is Nothing Then Exit Sub
+        ' Answered after this tick, so that the timer can go on to answer a dialog that the answer opens.
+        clock.Stop()
+        dialog.BeginInvoke(New Action(Sub() Reply(dialog)))
+    End Sub
+
+    Private Sub Reply(dialog As Form)
+        clock.Start()
         Dim reply As Object = If(answers.Count > 0, answers.Dequeue(), Nothing)
         Dim owner As Object = FieldOf(dialog, "owner")
         Dim text As Object = FieldOf(dialog, "msgbox_text")
