@@ -69,7 +69,6 @@ Public Class ModTests
     <Fact>
     Public Sub EditDetailsRefusesNonBitmapSplashAndCancelKeepsAll()
         Dim configpath As String = WriteMod(home, "Alpha", "Alpha" & vbLf & "Dev A" & vbLf & "1.0" & vbLf & "01-01-26" & vbLf & "a.example")
-        Dim before As String = File.ReadAllText(Path.Combine(configpath, "UT3MLConfig.ini"))
         Dim splash As String = Path.Combine(folder, "new.png")
         File.WriteAllText(splash, "not a bitmap")
         Dim edit As Action(Of Form) =
