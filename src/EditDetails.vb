@@ -100,7 +100,7 @@ Public Class EditDetails
         ' Copying the mod's bitmap onto itself is skipped; this must stay last because it exits
         ' early.
         If splashdest = txtSplash.Text Then Exit Sub
-        If txtSplash.Text.Substring(txtSplash.Text.Length - 4) = ".bmp" Then
+        If txtSplash.Text.EndsWith(".bmp", StringComparison.OrdinalIgnoreCase) Then
             File.Copy(txtSplash.Text, splashdest, True)
         Else
             MsgBox("Splash image is not a .bmp, it will not be copied over")
@@ -111,7 +111,7 @@ Public Class EditDetails
         Dim dlgOpen As New OpenFileDialog()
         Dim initpath As String = txtSplash.Text
         ' Keeps the folder part, e.g. "Mods\X\UT3MLSplash.bmp" gives "Mods\X".
-        initpath = initpath.Remove(initpath.LastIndexOf("\"))
+        If initpath.LastIndexOf("\") >= 0 Then initpath = initpath.Remove(initpath.LastIndexOf("\"))
         dlgOpen.InitialDirectory = initpath
         dlgOpen.Filter = "Bitmap files (*.bmp)|*.bmp"
         dlgOpen.FilterIndex = 2

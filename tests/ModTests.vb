@@ -38,7 +38,7 @@ Public Class ModTests
     <Fact>
     Public Sub EditDetailsLoadsAndSavesTheModsFiles()
         Dim configpath As String = WriteMod(home, "Alpha", "Alpha" & vbLf & "Dev A" & vbLf & "1.0" & vbLf & "01-01-26" & vbLf & "a.example")
-        Dim splash As String = Path.Combine(folder, "new.bmp")
+        Dim splash As String = Path.Combine(folder, "new.BMP")
         WriteBitmap(splash)
         Dim loaded As String() = Nothing
         Dim edit As Action(Of Form) =
@@ -84,7 +84,15 @@ Public Class ModTests
                 ed.txtName.Text = "Alpha III"
                 ed.Cancel_Button.PerformClick()
             End Sub
-        Using answers As New Answerer(edit, "OK", cancel), launcher As Form1 = ShowLauncher()
+        Dim clear As Action(Of Form) =
+            Sub(dialog)
+                Dim ed As EditDetails = dialog
+                ed.txtName.Text = "Alpha IV"
+                ed.txtSplash.Text = ""
+                ed.btnSplash.PerformClick()
+                ed.OK_Button.PerformClick()
+            End Sub
+        Using answers As New Answerer(edit, "OK", cancel, clear, Nothing, "OK"), launcher As Form1 = ShowLauncher()
             launcher.lstMods.Items(0).Selected = True
             launcher.btnEditDetails.PerformClick()
             Assert.StartsWith("Splash image is not a .bmp", answers.Messages.Single())
@@ -94,6 +102,9 @@ Public Class ModTests
             launcher.btnEditDetails.PerformClick()
             Assert.Equal(saved, File.ReadAllText(Path.Combine(configpath, "UT3MLConfig.ini")))
             Assert.Equal("Alpha II", launcher.lstMods.SelectedItems(0).Text)
+            launcher.btnEditDetails.PerformClick()
+            Assert.StartsWith("Splash image is not a .bmp", answers.Messages(1))
+            Assert.Equal("Alpha IV", launcher.lstMods.SelectedItems(0).Text)
         End Using
     End Sub
 
