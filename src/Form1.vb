@@ -204,7 +204,7 @@ Public Class Form1
             MsgBox("The UT3 Home directory has not been set, please set the path to your UT3 home directory.")
             SetHomeDirectory()
         End If
-        If txtUT3Home.Text = Nothing Then
+        If IO.Directory.Exists(txtUT3Home.Text) = False Then
             Exit Sub
         End If
 
@@ -415,11 +415,11 @@ Public Class Form1
             Dim item As String
 
             item = sr.ReadLine()
-            While Not sr.EndOfStream And Not item.StartsWith("GameName=")
+            While Not sr.EndOfStream AndAlso Not item.StartsWith("GameName=")
                 item = sr.ReadLine()
             End While
 
-            If Not sr.EndOfStream Then
+            If item IsNot Nothing AndAlso item.StartsWith("GameName=") Then
                 modname = item.Substring(9)
             End If
 
@@ -478,7 +478,7 @@ Public Class Form1
             MsgBox("The UT3 Home directory has not been set, please set the path to your UT3 home directory.")
             SetHomeDirectory()
         End If
-        If txtUT3Home.Text = Nothing Then
+        If IO.Directory.Exists(txtUT3Home.Text) = False Then
             Exit Sub
         End If
 
