@@ -29,28 +29,28 @@ Public Class EditDetails
         ' the later boxes empty.
         configfile = configpath + "\UT3MLConfig.ini"
         If File.Exists(configfile) Then
-            Using stty As StreamReader = New StreamReader(configfile)
-                txtName.Text = stty.ReadLine()
-                txtDeveloper.Text = stty.ReadLine()
-                txtVersion.Text = stty.ReadLine()
-                txtDate.Text = stty.ReadLine()
-                txtWebsite.Text = stty.ReadLine()
-                stty.Close()
+            Using sr As StreamReader = New StreamReader(configfile)
+                txtName.Text = sr.ReadLine()
+                txtDeveloper.Text = sr.ReadLine()
+                txtVersion.Text = sr.ReadLine()
+                txtDate.Text = sr.ReadLine()
+                txtWebsite.Text = sr.ReadLine()
+                sr.Close()
             End Using
         End If
 
         descriptionfile = configpath + "\UT3MLDescription.txt"
         If File.Exists(descriptionfile) Then
-            Using stty As StreamReader = New StreamReader(descriptionfile)
-                txtDescription.Text = stty.ReadToEnd()
+            Using sr As StreamReader = New StreamReader(descriptionfile)
+                txtDescription.Text = sr.ReadToEnd()
             End Using
         End If
 
         launchfile = configpath + "\UT3MLLaunching.txt"
         If File.Exists(launchfile) Then
-            Using stty As StreamReader = New StreamReader(launchfile)
-                txtPlay.Text = stty.ReadLine()
-                txtEditor.Text = stty.ReadLine()
+            Using sr As StreamReader = New StreamReader(launchfile)
+                txtPlay.Text = sr.ReadLine()
+                txtEditor.Text = sr.ReadLine()
             End Using
         End If
         splashfile = configpath + "\UT3MLSplash.bmp"
@@ -69,30 +69,30 @@ Public Class EditDetails
         'config
         configfile = configpath + "\UT3MLConfig.ini"
 
-        Using stty As StreamWriter = New StreamWriter(configfile)
-            stty.WriteLine(txtName.Text)
-            stty.WriteLine(txtDeveloper.Text)
-            stty.WriteLine(txtVersion.Text)
-            stty.WriteLine(txtDate.Text)
-            stty.WriteLine(txtWebsite.Text)
-            stty.Close()
+        Using sw As StreamWriter = New StreamWriter(configfile)
+            sw.WriteLine(txtName.Text)
+            sw.WriteLine(txtDeveloper.Text)
+            sw.WriteLine(txtVersion.Text)
+            sw.WriteLine(txtDate.Text)
+            sw.WriteLine(txtWebsite.Text)
+            sw.Close()
         End Using
 
 
         'description
         descriptionfile = configpath + "\UT3MLDescription.txt"
 
-        Using stty As StreamWriter = New StreamWriter(descriptionfile)
+        Using sw As StreamWriter = New StreamWriter(descriptionfile)
             ' Write rather than WriteLine, so ReadToEnd gives back exactly the text saved.
-            stty.Write(txtDescription.Text)
+            sw.Write(txtDescription.Text)
         End Using
 
         'launch
         launchfile = configpath + "\UT3MLLaunching.txt"
 
-        Using stty As StreamWriter = New StreamWriter(launchfile)
-            stty.WriteLine(txtPlay.Text)
-            stty.WriteLine(txtEditor.Text)
+        Using sw As StreamWriter = New StreamWriter(launchfile)
+            sw.WriteLine(txtPlay.Text)
+            sw.WriteLine(txtEditor.Text)
         End Using
 
         'splash
