@@ -194,10 +194,10 @@ Public Class Form1
         Dim ModName As String
         Dim ModDev As String
         Dim ModVer As String
-        Dim ModSite As String
+        Dim ModDate As String
         Dim index As Integer
         Dim Temp As Integer
-        Dim Args As String
+        Dim ModSite As String
 
         lstMods.Items.Clear()
         If txtUT3Home.Text = Nothing Then
@@ -215,8 +215,8 @@ Public Class Form1
                 ModName = sr.ReadLine()
                 ModDev = sr.ReadLine()
                 ModVer = sr.ReadLine()
+                ModDate = sr.ReadLine()
                 ModSite = sr.ReadLine()
-                Args = sr.ReadLine()
                 sr.Close()
             End Using
 
@@ -230,8 +230,8 @@ Public Class Form1
                 lstMods.Items(index).SubItems.Add(ModDev)
                 lstMods.Items(index).SubItems.Add(ModVer)
                 lstMods.Items(index).SubItems.Add(ModDir)
+                lstMods.Items(index).SubItems.Add(ModDate)
                 lstMods.Items(index).SubItems.Add(ModSite)
-                lstMods.Items(index).SubItems.Add(Args)
             Else
                 MsgBox("Invalid file format for " & ModDir)
             End If
