@@ -92,7 +92,6 @@ Public Class Form1
         Dim ut3 As String
         Dim ut3options As String
         Dim commandline As String
-        Dim dummy As Integer
 
         ut3 = txtUT3Path.Text & "\Binaries\UT3.exe"
         If IO.File.Exists(ut3) = False Then
@@ -122,7 +121,7 @@ Public Class Form1
         commandline = ut3 & " " & modoptions & " " & useroptions & ut3options
 
         'launch
-        dummy = Shell(commandline, vbNormalFocus)
+        Shell(commandline, vbNormalFocus)
 
     End Sub
 
@@ -196,7 +195,6 @@ Public Class Form1
         Dim ModVer As String
         Dim ModDate As String
         Dim index As Integer
-        Dim Temp As Integer
         Dim ModSite As String
 
         lstMods.Items.Clear()
@@ -223,8 +221,7 @@ Public Class Form1
             'put contents into list
             ModDir = DirPath
             If ModName <> Nothing And ModDev <> Nothing And ModVer <> Nothing Then
-                Temp = ModDir.Length - 16
-                ModDir = ModDir.Remove(Temp)
+                ModDir = ModDir.Remove(ModDir.Length - 16)
                 lstMods.Items.Add(ModName)
                 index = lstMods.Items.Count - 1
                 lstMods.Items(index).SubItems.Add(ModDev)
@@ -485,10 +482,8 @@ Public Class Form1
         For Each File As String In IO.Directory.GetFiles(txtUT3Home.Text, "DefaultEngine.ini", IO.SearchOption.AllDirectories)
 
             'Path is obtained from GetFiles, so automatically correct
-            Dim Path As String
-            Path = File
             'change path to the mod folder
-            Path = Path.Remove(File.Length - 24)
+            Dim Path As String = File.Remove(File.Length - 24)
 
             'process file
             AutoGenModFiles(Path)
@@ -522,7 +517,7 @@ Public Class Form1
     End Sub
 
     Private Sub btnRemove_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnRemove.Click
-        Dim config As Object
+        Dim config As String
         Dim modname As String
         Dim res As MsgBoxResult
 
